@@ -184,11 +184,11 @@
 
         If Not m_strFNM.Trim = "" And Not m_strSQL.Trim = "" Then
             Try
-                Dim conFGD As Database.conSQLite
+                Dim conFGD As Global.ZenvaVex.Database.conSQLite
                 If m_strPWD = "" Then
-                    conFGD = New Database.conSQLite(m_strFNM, False)
+                    conFGD = New Global.ZenvaVex.Database.conSQLite(m_strFNM, False)
                 Else
-                    conFGD = New Database.conSQLite(m_strFNM, m_strPWD, False)
+                    conFGD = New Global.ZenvaVex.Database.conSQLite(m_strFNM, m_strPWD, False)
                 End If
 
                 mfnc_objDataTable = conFGD.gfnc_getDataTable(m_strSQL)
