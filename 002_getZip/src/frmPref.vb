@@ -104,6 +104,8 @@ Public Class frmPref
                         ' exception is swallowed, and the dialog closes.
                         Me.mfnc_objCheckBox(intTempCode).Checked = blnTempChk
                     Next intIdx
+                    ' No group follows the last one (九州・沖縄), so it is judged here.
+                    If blnIsChecked And intTempDistCode = 8 Then chkKyusyu.Checked = True
 
                 End With
             End If
@@ -587,8 +589,9 @@ Public Class frmPref
 
         ' Paths containing a space are quoted. The folder gets its trailing backslash before
         ' quoting, so the quotes enclose it. The command extracts every entry matching "*". No
-        ' output buffer is passed, and any non-zero return is an error.
-        ret = Unlha(0, String.Format("x {0} {1} *", archiveFile, extractDir), Nothing, 0)
+        ' output buffer is used (an empty one of size 0: Mono cannot pass Nothing for a Declare's
+        ' String), and any non-zero return is an error.
+        ret = Unlha(0, String.Format("x {0} {1} *", archiveFile, extractDir), "", 0)
         If ret <> 0 Then
             '0以外は何らかのエラー
             Throw New ApplicationException("書庫の展開に失敗しました")
