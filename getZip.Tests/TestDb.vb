@@ -30,6 +30,29 @@ Public Class TestDb
         Assert.True(New conSQLite(Path.Combine(Folder, "zip.db"), Password, False).gfnc_blnExecute(strSQL))
     End Sub
 
+    ''' <summary>
+    ''' Calls open, which shows a modal dialog of type T, and runs inDialog on that dialog from a
+    ''' timer inside its loop; inDialog must close it. What inDialog throws is thrown here.
+    ''' </summary>
+    Public Shared Sub OnDialog(Of T As Form)(ByVal open As Action, ByVal inDialog As Action(Of T))
+        Dim exThrown As Exception = Nothing
+        Using tmr As New Timer
+            AddHandler tmr.Tick, Sub()
+                                     tmr.Stop()
+                                     Dim frm As T = Application.OpenForms.OfType(Of T)().Single()
+                                     Try
+                                         inDialog(frm)
+                                     Catch ex As Exception
+                                         exThrown = ex
+                                         frm.Close()
+                                     End Try
+                                 End Sub
+            tmr.Start()
+            open()
+        End Using
+        If exThrown IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(exThrown).Throw()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.CurrentDirectory = m_strOldFolder
         Directory.Delete(Folder, True)

@@ -27,19 +27,15 @@ Public Class frmGetZipTests
 
     <Fact>
     Public Sub About_ShowsTheFourValues()
-        Using db As New TestDb, frm As New frmGetZip, tmr As New Timer
+        Using db As New TestDb, frm As New frmGetZip
             Dim aryShown() As String = Nothing
             frm.Show()
-            ' The dialog is modal, so it is read and closed from a timer inside its loop.
-            AddHandler tmr.Tick, Sub()
-                                     tmr.Stop()
-                                     Dim frmAbout As Form = Application.OpenForms.OfType(Of ZenvaVex.frmAbout)().Single()
-                                     aryShown = {frmAbout.Controls("lblProgramName").Text, frmAbout.Controls("lblVersion").Text,
-                                                 frmAbout.Controls("lnkVersionLink").Text, frmAbout.Controls("lblCopyright").Text}
-                                     CType(frmAbout.Controls("cmdOK"), Button).PerformClick()
-                                 End Sub
-            tmr.Start()
-            frm.mnuAbout.PerformClick()
+            TestDb.OnDialog(Of ZenvaVex.frmAbout)(AddressOf frm.mnuAbout.PerformClick,
+                Sub(frmAbout)
+                    aryShown = {frmAbout.Controls("lblProgramName").Text, frmAbout.Controls("lblVersion").Text,
+                                frmAbout.Controls("lnkVersionLink").Text, frmAbout.Controls("lblCopyright").Text}
+                    CType(frmAbout.Controls("cmdOK"), Button).PerformClick()
+                End Sub)
 
             Assert.Equal({"郵便番号検索", "Version 3.0.0", "http://blog.example/entry-62.html", "Copyright (C) ZENVAVEX 2009-2011"}, aryShown)
         End Using
