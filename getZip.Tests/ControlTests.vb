@@ -9,6 +9,26 @@ Imports ZenvaVex.CustomControl.DataBase.SQLite
 Public Class ControlTests
 
     <Fact>
+    Public Sub ListView_ReadsRowsThroughFnmPwdSqlAndStretchesItsColumn()
+        Using db As New TestDb, frm As New Form, lst As New cctListView
+            frm.Controls.Add(lst)
+            lst.Width = 500
+            Dim typField(1) As cctListView.g_typField
+            typField(0).setValue("コード", HorizontalAlignment.Right, 60, "colCode")
+            typField(1).setValue("名称", HorizontalAlignment.Left, 100, "colName")
+            lst.Fields = typField
+            lst.AdjustColumn = 1
+            frm.Show()
+            lst.FNM = ".\zip.db"
+            lst.PWD = TestDb.Password
+            lst.SQL = "SELECT PREFCODE, PREFNAME FROM M_PREF WHERE PREFCODE BETWEEN 45 AND 47"
+
+            Assert.Equal({"宮崎県", "鹿児島県", "沖縄県"}, lst.Items.Cast(Of ListViewItem).Select(Function(lvi) lvi.SubItems(1).Text).ToArray())
+            Assert.Equal(500 - 60 - 20, lst.Columns(1).Width)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ComboBox_ListsColumnOneAndGivesColumnZeroAsCode()
         Using db As New TestDb, frm As New Form, ddl As New cctComboBoxSQLite
             frm.Controls.Add(ddl)
