@@ -68,6 +68,8 @@ Namespace Global.ZenvaVex
             'frmAbout
             '
             Me.AcceptButton = Me.cmdOK
+            Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
+            Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
             Me.ClientSize = New System.Drawing.Size(344, 145)
             Me.Controls.Add(Me.lblProgramName)
             Me.Controls.Add(Me.lblVersion)
