@@ -69,6 +69,18 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub Search_WithAllBoxesBlank_WarnsAndLeavesTheList()
+        Dim strCaption As String = Nothing
+        TestDb.OnDialog(Of Form)(Sub() Search("全国", " ", "", "　"),
+            Sub(box)
+                strCaption = box.Text
+                box.Close()
+            End Sub)
+        Assert.Equal("郵便番号検索", strCaption)
+        Assert.Equal("未検索", frm.lblGetCount.Text)
+    End Sub
+
+    <Fact>
     Public Sub Search_WithoutDataFolder_Fails()
         Directory.Delete(Path.Combine(db.Folder, "data"), True)
         Assert.Equal("データ取得失敗", Search("全国", "", "区", ""))

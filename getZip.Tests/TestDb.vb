@@ -31,7 +31,7 @@ Public Class TestDb
     End Sub
 
     ''' <summary>
-    ''' Calls open, which shows a modal dialog of type T, and runs inDialog on that dialog from a
+    ''' Calls open, which shows a modal dialog of type T, and runs inDialog on that newest form from a
     ''' timer inside its loop; inDialog must close it. What inDialog throws is thrown here.
     ''' </summary>
     Public Shared Sub OnDialog(Of T As Form)(ByVal open As Action, ByVal inDialog As Action(Of T))
@@ -39,7 +39,7 @@ Public Class TestDb
         Using tmr As New Timer
             AddHandler tmr.Tick, Sub()
                                      tmr.Stop()
-                                     Dim frm As T = Application.OpenForms.OfType(Of T)().Single()
+                                     Dim frm As T = CType(Application.OpenForms(Application.OpenForms.Count - 1), T)
                                      Try
                                          inDialog(frm)
                                      Catch ex As Exception
