@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Reflection
 Imports System.Text
-Imports ZenvaVex.Database
 
 ''' <summary>
 ''' Search, pick, copy and clear through frmGetZip, on Tokyo and Osaka used and their CSV files in

@@ -1,3 +1,4 @@
+Imports Microsoft.Data.Sqlite
 Imports System.Text.RegularExpressions
 
 Namespace Global.ZenvaVex.Database
@@ -48,7 +49,7 @@ Namespace Global.ZenvaVex.Database
             Next
 
             msub_open()
-            Using trn As Microsoft.Data.Sqlite.SqliteTransaction = m_con.BeginTransaction(), cmd As Microsoft.Data.Sqlite.SqliteCommand = m_con.CreateCommand()
+            Using trn As SqliteTransaction = m_con.BeginTransaction(), cmd As SqliteCommand = m_con.CreateCommand()
                 cmd.Transaction = trn
                 cmd.CommandText = "DROP TABLE IF EXISTS [" & strFile & "]; CREATE TABLE [" & strFile & "] (" & String.Join(", ", aryCol) & ")"
                 cmd.ExecuteNonQuery()
