@@ -25,6 +25,10 @@ Public Class ControlTests
 
             Assert.Equal({"宮崎県", "鹿児島県", "沖縄県"}, lst.Items.Cast(Of ListViewItem).Select(Function(lvi) lvi.SubItems(1).Text).ToArray())
             Assert.Equal(500 - 60 - 20, lst.Columns(1).Width)
+
+            ' A NULL cell is shown blank; 0 is shown as 0.
+            lst.SQL = "SELECT NULL, USE_FLAG FROM M_PREF WHERE PREFCODE = 47"
+            Assert.Equal({"", "0"}, {lst.Items(0).Text, lst.Items(0).SubItems(1).Text})
         End Using
     End Sub
 

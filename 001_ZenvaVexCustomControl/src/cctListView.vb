@@ -91,7 +91,7 @@
 
             For intIdxRow As Integer = 0 To objDataTable.Rows.Count - 1
                 Dim lvi As New System.Windows.Forms.ListViewItem
-                lvi.Text = objDataTable.Rows(intIdxRow).Item(0)
+                lvi.Text = NVL(objDataTable.Rows(intIdxRow).Item(0))
 
                 For intIdxCol As Integer = 1 To objDataTable.Columns.Count - 1
                     lvi.SubItems.Add(NVL(objDataTable.Rows(intIdxRow).Item(intIdxCol)))
@@ -129,10 +129,11 @@
     End Function
 
 
+    ' A database NULL (or Nothing) gives ""; any other value, 0, False and "" among them, is kept.
     Private Function NVL(ByVal objValue As Object) As Object
         NVL = ""
         Try
-            If Not objValue = Nothing Then NVL = objValue
+            If Not objValue Is Nothing AndAlso Not IsDBNull(objValue) Then NVL = objValue
         Catch ex As Exception
 
         End Try
