@@ -96,6 +96,30 @@ Public Class frmPrefTests
     End Sub
 
     <Fact>
+    Public Sub Entry_FailedDownloadShowsTheMessageAndLeavesNoFetchDate()
+        Using db As New TestDb, frm As New frmGetZip
+            frm.Show()
+            Dim strCaption As String = Nothing
+            TestDb.OnDialog(Of frmPref)(AddressOf frm.mnuSelectPref.PerformClick,
+                Sub(dlg)
+                    ' The archive server has no 01hokkai.lzh (nor runs here), so the download fails.
+                    dlg.chk01.Checked = True
+                    TestDb.OnDialog(Of Form)(AddressOf dlg.cmdEntry.PerformClick,
+                        Sub(box)
+                            strCaption = box.Text
+                            box.Close()
+                        End Sub)
+                    dlg.cmdCancel.PerformClick()
+                End Sub)
+
+            Assert.Equal("都道府県選択", strCaption)
+            Dim dtb As DataTable = New conSQLite(".\zip.db", TestDb.Password, False).gfnc_getDataTable(
+                "SELECT USE_FLAG, GET_DATE FROM M_PREF WHERE PREFCODE = 1")
+            Assert.Equal({"1", "299912"}, {dtb.Rows(0)(0).ToString, dtb.Rows(0)(1).ToString})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Extract_RefusesAFileThatIsNoLzhArchive()
         Using db As New TestDb
             File.WriteAllText("plain.lzh", "not an archive")

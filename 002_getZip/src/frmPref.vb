@@ -325,10 +325,8 @@ Public Class frmPref
         strSQL &= "UPDATE M_PREF" & vbCrLf
         ' Only the prefecture boxes decide what is saved; region boxes are never read here.
         If mfnc_objCheckBox(intPrefCode).Checked Then
+            ' GET_DATE is kept: mfnc_blnDownload stamps this month only after the extraction.
             strSQL &= "SET    USE_FLAG = 1" & vbCrLf
-            ' Ticked prefectures are stamped with this month before any download runs.
-            ' mfnc_blnDownload stamps the month again after each extraction.
-            strSQL &= "      ,GET_DATE = '" & Format(Now(), "yyyyMM") & "'" & vbCrLf
         Else
             strSQL &= "SET    USE_FLAG = 0" & vbCrLf
             ' '299912' sorts after any real month, so mfnc_clrChkData shows the prefecture as
@@ -474,14 +472,22 @@ Public Class frmPref
                         '郵便ＵＲＬからファイルを取得(選択可否ﾌﾗｸﾞ1のみ指定ﾌｫﾙﾀﾞに取得)
                         If .Rows(intIdx).Item(3) = 1 Then
                             Dim wc As System.Net.WebClient = New System.Net.WebClient
-                            ' The URL and work folder are joined with "/" and "\", so both
-                            ' settings are expected without a trailing separator. DownloadFile
-                            ' replaces any existing file of the same name.
-                            wc.DownloadFile(strUrl & "/" & strLhaFile, strWork & "\" & strLhaFile)
-                            wc.Dispose()
-                            ' Extracts into the data folder. LhaExtractArchive throws on any
-                            ' failure instead of returning a result.
-                            LhaExtractArchive(strWork & "\" & strLhaFile, strDir)
+                            Try
+                                ' The URL and work folder are joined with "/" and "\", so both
+                                ' settings are expected without a trailing separator. DownloadFile
+                                ' replaces any existing file of the same name.
+                                wc.DownloadFile(strUrl & "/" & strLhaFile, strWork & "\" & strLhaFile)
+                                ' Extracts into the data folder. LhaExtractArchive throws on any
+                                ' failure instead of returning a result.
+                                LhaExtractArchive(strWork & "\" & strLhaFile, strDir)
+                            Catch ex As Exception
+                                ' A failed download or extraction ends the loop and marks the
+                                ' transaction for rollback, as a failed update does.
+                                blnRet = False
+                                Exit For
+                            Finally
+                                wc.Dispose()
+                            End Try
                             ' Records this month as the fetch date. The first failed update ends
                             ' the loop and marks the transaction for rollback.
                             If Not g_objSQLite.gfnc_blnExecute(mfnc_sqlRepPref(CType(.Rows(intIdx).Item(0), Integer))) Then
