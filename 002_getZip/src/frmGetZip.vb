@@ -127,6 +127,7 @@ Public Class frmGetZip
         frm.VersionLink = "http://blog.example/entry-62.html"
         frm.Copyright = "ZENVAVEX 2009-2011"
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     '---------------------------------------------
@@ -279,6 +280,7 @@ Public Class frmGetZip
                                     rowAdd(1) = dtbGet.Rows(idxData)(1)
                                     rowAdd(2) = dtbGet.Rows(idxData)(2)
                                     rowAdd(3) = dtbGet.Rows(idxData)(3)
+                                    rowAdd(4) = dtbGet.Rows(idxData)(4)
 
                                     dtbAll.Rows.Add(rowAdd)
                                 Next

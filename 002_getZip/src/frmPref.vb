@@ -30,8 +30,8 @@ Public Class frmPref
 
         '-----------------------------------------------------------------------------
         If Not mfnc_blnGetData() Then                                               '選択都道府県選択DB取得
-            ' A failed read, including any exception swallowed in mfnc_blnGetData, closes the
-            ' dialog while it is loading.
+            ' A failed read, including an exception shown by mfnc_blnGetData, closes the dialog
+            ' while it is loading.
             Me.Close()                                                              'エラーの場合Formを閉じる
         End If
 
@@ -101,7 +101,7 @@ Public Class frmPref
                         ' Ticking a box raises chk01_CheckedChanged, which runs one M_PREF query
                         ' to pick the colour. Setting False on a box that is already unticked
                         ' raises nothing. A PREFCODE outside 1–47 gives Nothing here; the
-                        ' exception is swallowed, and the dialog closes.
+                        ' exception's message is shown, and the dialog closes.
                         Me.mfnc_objCheckBox(intTempCode).Checked = blnTempChk
                     Next intIdx
                     ' No group follows the last one (九州・沖縄), so it is judged here.
@@ -113,7 +113,7 @@ Public Class frmPref
             ' unticked.
             blnRtn = True
         Catch e As Exception
-
+            MsgBox(e.Message, MsgBoxStyle.Critical, mcst_strProgramName)
         End Try
 
         Return blnRtn
