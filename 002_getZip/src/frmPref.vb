@@ -1,9 +1,10 @@
 Imports System.IO
 
 ''' <summary>
-''' Dialog where the user ticks prefectures one by one or by region. Saving writes USE_FLAG and
-''' GET_DATE to M_PREF for all 47 codes, then downloads and extracts the archive of each ticked
-''' prefecture and deletes the files of each unticked one.
+''' Dialog where the user ticks prefectures one by one or by region. Saving writes USE_FLAG to
+''' M_PREF for all 47 codes ('299912' as GET_DATE of unticked ones), then downloads and extracts the
+''' archive of each ticked prefecture, stamping its GET_DATE, and deletes the files of each unticked
+''' one.
 ''' </summary>
 Public Class frmPref
 
