@@ -185,14 +185,14 @@
 
         If Not m_strFNM.Trim = "" And Not m_strSQL.Trim = "" Then
             Try
-                Dim conFGD As Global.ZenvaVex.Database.conSQLite
+                Dim objSQLite As Global.ZenvaVex.Database.conSQLite
                 If m_strPWD = "" Then
-                    conFGD = New Global.ZenvaVex.Database.conSQLite(m_strFNM, False)
+                    objSQLite = New Global.ZenvaVex.Database.conSQLite(m_strFNM, False)
                 Else
-                    conFGD = New Global.ZenvaVex.Database.conSQLite(m_strFNM, m_strPWD, False)
+                    objSQLite = New Global.ZenvaVex.Database.conSQLite(m_strFNM, m_strPWD, False)
                 End If
 
-                mfnc_objDataTable = conFGD.gfnc_getDataTable(m_strSQL)
+                mfnc_objDataTable = objSQLite.gfnc_getDataTable(m_strSQL)
             Catch ex As Exception
             End Try
         End If

@@ -7,7 +7,7 @@ Public Class frmGetZip
 
     Private Const mcst_strProgramID As String = "getZip"
     Private Const mcst_strProgramName As String = "郵便番号検索"
-    Private Const msct_strFileName As String = ".\zip.db"
+    Private Const mcst_strFileName As String = ".\zip.db"
     Private Const mcst_strPassword As String = "YOUR_DB_PASSWORD"
 
     ''' <summary>
@@ -25,14 +25,14 @@ Public Class frmGetZip
     '戻り概要　　：なし
     '解説　　　　：
     '---------------------------------------------
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGetZip_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strFolder As String
         Dim strWork As String
 
         Me.Text = mcst_strProgramName
 
         '必要なオブジェクトをインスタンス化
-        g_objSQLite = New conSQLite(msct_strFileName, mcst_strPassword, True)
+        g_objSQLite = New conSQLite(mcst_strFileName, mcst_strPassword, True)
 
         Call msub_setDdl()                             '対象検索項目のドロップダウンリストを初期化
         Call msub_setListView()
@@ -138,7 +138,7 @@ Public Class frmGetZip
     '---------------------------------------------
     Private Sub msub_setDdl()
 
-        ddlPref.FNM = msct_strFileName
+        ddlPref.FNM = mcst_strFileName
         ddlPref.PWD = mcst_strPassword
         ddlPref.SQL = mfnc_sqlGetPref()
     End Sub

@@ -235,7 +235,7 @@ Public Class frmPref
 
     '---登録ボタンClick------------------------------------------------------------
     Private Sub cmdEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEntry.Click
-        Dim blnIsEfftct As Boolean = False                                      '実行可否用
+        Dim blnIsExecuted As Boolean = False                                    '実行可否用
 
         ' If no transaction can be started, the click does nothing and shows no message.
         If g_objSQLite.gfnc_blnBeginTransaction() = True Then                   'トランザクション開始
@@ -245,8 +245,8 @@ Public Class frmPref
             ' ticked or not. The first failed statement ends the loop with the flag False, which
             ' leads to a rollback.
             For i = 1 To 47
-                blnIsEfftct = g_objSQLite.gfnc_blnExecute(mfnc_sqlRepData(i))   '反数するSQL文実行
-                If Not blnIsEfftct Then
+                blnIsExecuted = g_objSQLite.gfnc_blnExecute(mfnc_sqlRepData(i)) '反数するSQL文実行
+                If Not blnIsExecuted Then
                     Exit For
                 End If
             Next i
@@ -254,7 +254,7 @@ Public Class frmPref
             ' And, not AndAlso, so EndTransaction always runs and receives the flag to commit or
             ' roll back. The download starts only after all 47 updates are committed. If the
             ' download then fails, those updates stay committed and the dialog stays open.
-            If g_objSQLite.gfnc_blnEndTransaction(blnIsEfftct) And blnIsEfftct Then 'Commint・Rollback
+            If g_objSQLite.gfnc_blnEndTransaction(blnIsExecuted) And blnIsExecuted Then 'Commit・Rollback
                 'DB更新成功の場合データファイルの取得を行う
                 Dim retMsg As String = ""
                 If mfnc_blnDownload() Then
@@ -462,7 +462,7 @@ Public Class frmPref
             '選択可否ﾌﾗｸﾞ1で本体ファイルをワークフォルダに取得する
 
             If g_objSQLite.gfnc_blnBeginTransaction() = True Then
-                Dim blnRet As Boolean = True  'Commint・Rollback用
+                Dim blnCommit As Boolean = True  'Commit・Rollback用
                 With objData
                     For intIdx = 0 To .Rows.Count - 1
 
@@ -484,7 +484,7 @@ Public Class frmPref
                             Catch ex As Exception
                                 ' A failed download or extraction ends the loop and marks the
                                 ' transaction for rollback, as a failed update does.
-                                blnRet = False
+                                blnCommit = False
                                 Exit For
                             Finally
                                 wc.Dispose()
@@ -492,7 +492,7 @@ Public Class frmPref
                             ' Records this month as the fetch date. The first failed update ends
                             ' the loop and marks the transaction for rollback.
                             If Not g_objSQLite.gfnc_blnExecute(mfnc_sqlRepPref(CType(.Rows(intIdx).Item(0), Integer))) Then
-                                blnRet = False
+                                blnCommit = False
                                 Exit For
                             End If
 
@@ -513,7 +513,7 @@ Public Class frmPref
 
                 ' Same non-short-circuit And. A rollback undoes only the GET_DATE updates; files
                 ' already downloaded, extracted or deleted in the loop stay as they are.
-                If g_objSQLite.gfnc_blnEndTransaction(blnRet) And blnRet Then
+                If g_objSQLite.gfnc_blnEndTransaction(blnCommit) And blnCommit Then
                     blnRtn = True
                 Else
                     blnRtn = False
