@@ -198,15 +198,11 @@ Public Class frmGetZip
     '解説　　　　：郵便番号情報抽出
     '---------------------------------------------
     Private Sub cmdSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelect.Click
-        Dim strMsg As String = ""
-
         '数字を入力した項目が1件もない場合は警告して終了
         If txtZip.Text.Trim.Length + txtAddress.Text.Trim.Length + txtRuby.Text.Trim.Length <= 0 Then
             ' Shown only when all three boxes are blank after trimming. A chosen prefecture alone
             ' does not count as a condition.
-            strMsg = "膨大なデータが抽出されてしまいます。" & vbCrLf & "何らかの条件を指定してください"
-
-            MsgBox(strMsg, vbCritical, mcst_strProgramName)
+            MsgBox("膨大なデータが抽出されてしまいます。" & vbCrLf & "何らかの条件を指定してください", vbCritical, mcst_strProgramName)
             Exit Sub
         End If
 
@@ -250,7 +246,7 @@ Public Class frmGetZip
                 m_objCSV = New conCSV(strFolder, "NO", False)
 
                 '選択中の都道府県コードを取得
-                If CDbl(ddlPref.CODE) = 0 Then
+                If ddlPref.CODE = 0 Then
                     '全都道府県が対象の場合について、個別に都道府県データ取得後、まとめて一覧表示
                     dtbGet = Nothing
                     dtbAll = Nothing

@@ -87,7 +87,7 @@ Public Class frmPref
                                 ' USE_FLAG is not 1 clears this.
                                 blnIsChecked = True
                             End If
-                            intTempDistCode = CType(.Rows(intIdx).Item(0), Integer)
+                            intTempDistCode = .Rows(intIdx).Item(0)
                         End If
 
                         If .Rows(intIdx).Item(3) = 1 Then
@@ -98,7 +98,7 @@ Public Class frmPref
                         End If
 
                         'チェックボックス操作
-                        intTempCode = CType(.Rows(intIdx).Item(1), Integer)     '取得したPREFCODE
+                        intTempCode = .Rows(intIdx).Item(1)     '取得したPREFCODE
                         ' Ticking a box raises chk01_CheckedChanged, which runs one M_PREF query
                         ' to pick the colour. Setting False on a box that is already unticked
                         ' raises nothing. A PREFCODE outside 1–47 gives Nothing here; the
@@ -256,12 +256,10 @@ Public Class frmPref
             ' download then fails, those updates stay committed and the dialog stays open.
             If g_objSQLite.gfnc_blnEndTransaction(blnIsExecuted) And blnIsExecuted Then 'Commit・Rollback
                 'DB更新成功の場合データファイルの取得を行う
-                Dim retMsg As String = ""
                 If mfnc_blnDownload() Then
                     Me.Close()
                 Else
-                    retMsg = "データファイルの取得に失敗しました。"
-                    MsgBox(retMsg, MsgBoxStyle.Critical, mcst_strProgramName)
+                    MsgBox("データファイルの取得に失敗しました。", MsgBoxStyle.Critical, mcst_strProgramName)
                 End If
 
             End If
@@ -313,7 +311,7 @@ Public Class frmPref
         Dim strSQL As String = ""
         strSQL &= "SELECT   GET_DATE" & vbCrLf
         strSQL &= "FROM     M_PREF" & vbCrLf
-        strSQL &= "WHERE    PREFCODE = " & CStr(intPrefCode) & vbCrLf     '反数を行うためのﾊﾟﾗﾒｰﾀ設定
+        strSQL &= "WHERE    PREFCODE = " & intPrefCode & vbCrLf     '反数を行うためのﾊﾟﾗﾒｰﾀ設定
         ' Excludes code 0, the same as the download query.
         strSQL &= " AND     PREFCODE <> 0"
         mfnc_sqlChkData = strSQL
@@ -334,7 +332,7 @@ Public Class frmPref
             ' having no data.
             strSQL &= "      ,GET_DATE = '299912'" & vbCrLf
         End If
-        strSQL &= "WHERE  PREFCODE = " & CStr(intPrefCode)  '反数を行うためのﾊﾟﾗﾒｰﾀ設定
+        strSQL &= "WHERE  PREFCODE = " & intPrefCode  '反数を行うためのﾊﾟﾗﾒｰﾀ設定
 
         mfnc_sqlRepData = strSQL
     End Function
@@ -491,7 +489,7 @@ Public Class frmPref
                             End Try
                             ' Records this month as the fetch date. The first failed update ends
                             ' the loop and marks the transaction for rollback.
-                            If Not g_objSQLite.gfnc_blnExecute(mfnc_sqlRepPref(CType(.Rows(intIdx).Item(0), Integer))) Then
+                            If Not g_objSQLite.gfnc_blnExecute(mfnc_sqlRepPref(.Rows(intIdx).Item(0))) Then
                                 blnCommit = False
                                 Exit For
                             End If
@@ -529,7 +527,7 @@ Public Class frmPref
 
         strSQL &= "UPDATE M_PREF" & vbCrLf
         strSQL &= "SET    GET_DATE = '" & Format(Now(), "yyyyMM") & "'" & vbCrLf
-        strSQL &= "WHERE  PREFCODE = " & CStr(intPrefCode)
+        strSQL &= "WHERE  PREFCODE = " & intPrefCode
 
         mfnc_sqlRepPref = strSQL
 
