@@ -223,8 +223,8 @@ Public Class frmGetZip
     '解説　　　　：検索条件リストから抽出して表示リスト作成
     '---------------------------------------------
     Private Function mfnc_blnGetData() As Boolean
-        Dim idxPref As Integer                'ループカンウタ
-        Dim idxData As Integer                'ループカンウタ
+        Dim idxPref As Integer                'ループカウンタ
+        Dim idxData As Integer                'ループカウンタ
         Dim blnRtn As Boolean = False
 
         Dim strFolder As String             '郵便番号CSVファイル格納フォルダー名
@@ -353,7 +353,7 @@ Public Class frmGetZip
         '複数検索対応のため、スペース（半角、全角）で区切られた単語ごとに検索
         If txtAddress.Text.Trim.Length > 0 Then
             '全角スペースを半角に読み替え
-            arrayStrWord = txtAddress.Text.Trim.Replace("　", " ").Split(Chr(&H20))
+            arrayStrWord = txtAddress.Text.Trim.Replace("　", " ").Split(" "c)
 
             '”AND”によるSQL文の生成
             For idx = 0 To arrayStrWord.Length - 1
@@ -367,7 +367,7 @@ Public Class frmGetZip
         '複数検索対応のため、スペース（半角、全角）で区切られた単語ごとに検索
         If txtRuby.Text.Trim.Length > 0 Then
             '全角スペースを半角に読み替え
-            arrayStrWord = txtRuby.Text.Trim.Replace("　", " ").Split(Chr(&H20))
+            arrayStrWord = txtRuby.Text.Trim.Replace("　", " ").Split(" "c)
 
             '”AND”によるSQL文の生成
             For idx = 0 To arrayStrWord.Length - 1

@@ -48,7 +48,7 @@ Public Class frmPref
             If Not objData Is Nothing Then
 
                 Dim intTempDistCode As Integer = 0                                  '地方コードTemp
-                Dim blnIsChecked As Boolean = True                                  '地方内のﾁｪｯｸBox.chekedチェック用
+                Dim blnIsChecked As Boolean = True                                  '地方内のﾁｪｯｸBox.checkedチェック用
                 Dim blnTempChk As Boolean = False                                   'ﾁｪｯｸボックス操作用Temp
                 Dim intTempCode As Integer                                          'チェックボックス操作用Temp
 
@@ -239,13 +239,13 @@ Public Class frmPref
 
         ' If no transaction can be started, the click does nothing and shows no message.
         If g_objSQLite.gfnc_blnBeginTransaction() = True Then                   'トランザクション開始
-            '反数用のSQL文を実行
+            '反映用のSQL文を実行
             Dim i As Integer
             ' 47 matches chk01–chk47 and the range of mfnc_objCheckBox. Every row is rewritten,
             ' ticked or not. The first failed statement ends the loop with the flag False, which
             ' leads to a rollback.
             For i = 1 To 47
-                blnIsExecuted = g_objSQLite.gfnc_blnExecute(mfnc_sqlRepData(i)) '反数するSQL文実行
+                blnIsExecuted = g_objSQLite.gfnc_blnExecute(mfnc_sqlRepData(i)) '反映するSQL文実行
                 If Not blnIsExecuted Then
                     Exit For
                 End If
@@ -311,13 +311,13 @@ Public Class frmPref
         Dim strSQL As String = ""
         strSQL &= "SELECT   GET_DATE" & vbCrLf
         strSQL &= "FROM     M_PREF" & vbCrLf
-        strSQL &= "WHERE    PREFCODE = " & intPrefCode & vbCrLf     '反数を行うためのﾊﾟﾗﾒｰﾀ設定
+        strSQL &= "WHERE    PREFCODE = " & intPrefCode & vbCrLf     '反映を行うためのﾊﾟﾗﾒｰﾀ設定
         ' Excludes code 0, the same as the download query.
         strSQL &= " AND     PREFCODE <> 0"
         mfnc_sqlChkData = strSQL
     End Function
 
-    '---反数SQL生成----------------------------------------------------------------
+    '---反映SQL生成----------------------------------------------------------------
     Private Function mfnc_sqlRepData(ByVal intPrefCode As Integer) As String
         Dim strSQL As String = ""
 
@@ -332,7 +332,7 @@ Public Class frmPref
             ' having no data.
             strSQL &= "      ,GET_DATE = '299912'" & vbCrLf
         End If
-        strSQL &= "WHERE  PREFCODE = " & intPrefCode  '反数を行うためのﾊﾟﾗﾒｰﾀ設定
+        strSQL &= "WHERE  PREFCODE = " & intPrefCode  '反映を行うためのﾊﾟﾗﾒｰﾀ設定
 
         mfnc_sqlRepData = strSQL
     End Function
